@@ -101,4 +101,72 @@ Namespace hr.valvavio.mango
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.42")>  _
     Public Delegate Sub PublishApplicationCompletedEventHandler(ByVal sender As Object, ByVal e As PublishApplicationCompletedEventArgs)
     
+    Partial Public Class GetApplicationVersionCompletedEventArgs
+        Inherits AsyncCompletedEventArgs
+
+        Private results() As Object
+
+        Friend Sub New(ByVal results() As Object, ByVal exception As Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+            MyBase.New(exception, cancelled, userState)
+            Me.results = results
+        End Sub
+
+        Public ReadOnly Property Result() As String
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(0),String)
+            End Get
+        End Property
+    End Class
+
+    ' The client of the web service at Url: each XAsync raises XCompleted when the call ends.
+    <WebServiceBinding([Namespace]:="http://tempuri.org/")>  _
+    Partial Public Class Service
+        Inherits SoapHttpClientProtocol
+
+        Public Event GetDictionaryCompleted As GetDictionaryCompletedEventHandler
+
+        Public Event SearchDictionaryCompleted As SearchDictionaryCompletedEventHandler
+
+        Public Event PublishApplicationCompleted As PublishApplicationCompletedEventHandler
+
+        Public Event GetApplicationVersionCompleted As GetApplicationVersionCompletedEventHandler
+
+        <SoapDocumentMethod()>  _
+        Public Function GetDictionary() As DataSet
+            Return Invoke("GetDictionary", {})(0)
+        End Function
+
+        Public Sub GetDictionaryAsync(ByVal userState As Object)
+            InvokeAsync("GetDictionary", {}, Sub(e) RaiseEvent GetDictionaryCompleted(Me, New GetDictionaryCompletedEventArgs(e.Results, e.Error, e.Cancelled, e.UserState)), userState)
+        End Sub
+
+        <SoapDocumentMethod()>  _
+        Public Function SearchDictionary(ByVal text As String) As DataSet
+            Return Invoke("SearchDictionary", {text})(0)
+        End Function
+
+        Public Sub SearchDictionaryAsync(ByVal text As String, ByVal userState As Object)
+            InvokeAsync("SearchDictionary", {text}, Sub(e) RaiseEvent SearchDictionaryCompleted(Me, New SearchDictionaryCompletedEventArgs(e.Results, e.Error, e.Cancelled, e.UserState)), userState)
+        End Sub
+
+        <SoapDocumentMethod()>  _
+        Public Function PublishApplication(ByVal name As String, ByVal version As String) As String
+            Return Invoke("PublishApplication", {name, version})(0)
+        End Function
+
+        Public Sub PublishApplicationAsync(ByVal name As String, ByVal version As String, ByVal userState As Object)
+            InvokeAsync("PublishApplication", {name, version}, Sub(e) RaiseEvent PublishApplicationCompleted(Me, New PublishApplicationCompletedEventArgs(e.Results, e.Error, e.Cancelled, e.UserState)), userState)
+        End Sub
+
+        <SoapDocumentMethod()>  _
+        Public Function GetApplicationVersion(ByVal name As String) As String
+            Return Invoke("GetApplicationVersion", {name})(0)
+        End Function
+
+        Public Sub GetApplicationVersionAsync(ByVal name As String, ByVal userState As Object)
+            InvokeAsync("GetApplicationVersion", {name}, Sub(e) RaiseEvent GetApplicationVersionCompleted(Me, New GetApplicationVersionCompletedEventArgs(e.Results, e.Error, e.Cancelled, e.UserState)), userState)
+        End Sub
+    End Class
+
 End Namespace
